@@ -1,0 +1,2 @@
+Public Class MainForm
+End Class
