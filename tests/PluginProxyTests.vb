@@ -2,7 +2,7 @@ Public Class PluginProxyTests
     Implements IDisposable
 
     Private ReadOnly Form As dotView.IDE.MainForm = dotView.IDE.My.MyProject.Forms.MainForm
-    Private ReadOnly Host As New dotView.IDE.PluginProxy()
+    Private ReadOnly Host As dotView.IDE.PluginProxy = Form.Proxy
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Form.Dispose()
@@ -41,5 +41,29 @@ Public Class PluginProxyTests
         cancel = False
         Host.Exit()
         Assert.True(Form.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub AddInInPluginPathIsHandedTheHostThenHearsLoadAndUnload()
+        IO.Directory.CreateDirectory(Host.PluginPath)
+        IO.File.Copy(GetType(RecordingAddIn).Assembly.Location, Host.PluginPath & "AddIn.dll", True)
+        RecordingAddIn.Heard = ""
+        Form.Show()
+        Assert.Same(Host, RecordingAddIn.Host)
+        Assert.Equal("handed load ", RecordingAddIn.Heard)
+        Form.Close()
+        Assert.Equal("handed load unload ", RecordingAddIn.Heard)
+    End Sub
+End Class
+
+Public Class RecordingAddIn
+    Implements IPlugin
+    Public Shared Host As IAppHost, Heard As String
+
+    Public Sub Initialize(ByVal host As IAppHost) Implements IPlugin.Initialize
+        RecordingAddIn.Host = host
+        Heard &= "handed "
+        AddHandler host.ApplicationLoad, Sub(e) Heard &= "load "
+        AddHandler host.ApplicationUnload, Sub(e) Heard &= "unload "
     End Sub
 End Class
