@@ -17,4 +17,9 @@ Public Class MainForm
     Private Sub MainForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         Proxy.RaiseApplicationUnload()
     End Sub
+
+    Private Sub dockPanel_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dockPanel.SelectedIndexChanged
+        Dim editor = TryCast(dockPanel.SelectedTab, SDK.EditorModule)
+        If editor IsNot Nothing Then Proxy.RaiseSelectEditor(editor)
+    End Sub
 End Class

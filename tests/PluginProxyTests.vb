@@ -54,6 +54,19 @@ Public Class PluginProxyTests
         Form.Close()
         Assert.Equal("handed load unload ", RecordingAddIn.Heard)
     End Sub
+
+    <Fact>
+    Public Sub SelectingAnEditorTabRaisesSelectEditorWithThatEditor()
+        Dim first As New EditorModule(), second As New EditorModule(), plain As New TabPage(), selected As EditorModule = Nothing
+        Form.Show()
+        Form.dockPanel.TabPages.AddRange({first, second, plain})
+        AddHandler Host.SelectEditor, Sub(e) selected = e.Editor
+        Form.dockPanel.SelectedTab = second
+        Assert.Same(second, selected)
+        selected = Nothing
+        Form.dockPanel.SelectedTab = plain
+        Assert.Null(selected)
+    End Sub
 End Class
 
 Public Class RecordingAddIn
