@@ -95,7 +95,8 @@ Public Class PluginProxy
     End Sub
 
     Public Sub ForceExit() Implements dotView.SDK.IAppHost.ForceExit
-        MainForm.Close()
+        RaiseApplicationUnload()
+        MainForm.Dispose()
     End Sub
 
     Public ReadOnly Property MenuEntry() As System.Windows.Forms.MenuStrip Implements dotView.SDK.IAppHost.MenuEntry

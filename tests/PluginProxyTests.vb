@@ -32,14 +32,12 @@ Public Class PluginProxyTests
     End Sub
 
     <Fact>
-    Public Sub ExitClosesTheFormUnlessClosingIsCancelled()
-        Dim cancel = True
-        AddHandler Form.FormClosing, Sub(sender, e) e.Cancel = cancel
+    Public Sub ClosingHandlerCancelsExitButNotForceExit()
+        AddHandler Form.FormClosing, Sub(sender, e) e.Cancel = True
         Form.Show()
         Host.Exit()
         Assert.True(Form.Visible)
-        cancel = False
-        Host.Exit()
+        Host.ForceExit()
         Assert.True(Form.IsDisposed)
     End Sub
 
@@ -51,7 +49,7 @@ Public Class PluginProxyTests
         Form.Show()
         Assert.Same(Host, RecordingAddIn.Host)
         Assert.Equal("handed load ", RecordingAddIn.Heard)
-        Form.Close()
+        Host.Exit()
         Assert.Equal("handed load unload ", RecordingAddIn.Heard)
     End Sub
 
