@@ -7,16 +7,16 @@ Partial Class MainForm
         Me.toolbarHandler = New ToolStripContainer()
         Me.dockPanel = New dotView.Components.Docking.DockPanel()
         Me.statusBar = New StatusStrip()
-        Me.libStState = New ToolStripStatusLabel()
-        Me.libStLine = New ToolStripStatusLabel()
-        Me.libStCol = New ToolStripStatusLabel()
-        Me.libStSel = New ToolStripStatusLabel()
+        Me.lblStState = New ToolStripStatusLabel()
+        Me.lblStLine = New ToolStripStatusLabel()
+        Me.lblStCol = New ToolStripStatusLabel()
+        Me.lblStSel = New ToolStripStatusLabel()
         Me.stProgress = New ToolStripProgressBar()
         Me.toolbarHandler.ContentPanel.Controls.Add(Me.dockPanel)
         Me.toolbarHandler.Dock = DockStyle.Fill
         Me.dockPanel.Dock = DockStyle.Fill
-        Me.statusBar.Items.AddRange(New ToolStripItem() {Me.libStState, Me.libStLine, Me.libStCol, Me.libStSel, Me.stProgress})
-        Me.libStState.Spring = True
+        Me.statusBar.Items.AddRange(New ToolStripItem() {Me.lblStState, Me.lblStLine, Me.lblStCol, Me.lblStSel, Me.stProgress})
+        Me.lblStState.Spring = True
         Me.stProgress.Visible = False
         Me.ClientSize = New System.Drawing.Size(800, 600)
         Me.Controls.Add(Me.toolbarHandler)
@@ -30,9 +30,9 @@ Partial Class MainForm
     Friend WithEvents toolbarHandler As ToolStripContainer
     Friend WithEvents dockPanel As dotView.Components.Docking.DockPanel
     Friend WithEvents statusBar As StatusStrip
-    Friend WithEvents libStState As ToolStripStatusLabel
-    Friend WithEvents libStLine As ToolStripStatusLabel
-    Friend WithEvents libStCol As ToolStripStatusLabel
-    Friend WithEvents libStSel As ToolStripStatusLabel
+    Friend WithEvents lblStState As ToolStripStatusLabel
+    Friend WithEvents lblStLine As ToolStripStatusLabel
+    Friend WithEvents lblStCol As ToolStripStatusLabel
+    Friend WithEvents lblStSel As ToolStripStatusLabel
     Friend WithEvents stProgress As ToolStripProgressBar
 End Class

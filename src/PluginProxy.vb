@@ -123,7 +123,7 @@ Public Class PluginProxy
 
     Public Sub HideLoading() Implements dotView.SDK.IAppHost.HideLoading
         MainForm.stProgress.Visible = False
-        MainForm.libStState.Text = "Done"
+        MainForm.lblStState.Text = "Done"
     End Sub
 
     ''' <summary>
@@ -138,19 +138,19 @@ Public Class PluginProxy
     End Sub
 
     Public Sub SetStatusText(ByVal text As String) Implements dotView.SDK.IAppHost.SetStatusText
-        MainForm.libStState.Text = text
+        MainForm.lblStState.Text = text
         My.Application.DoEvents()
     End Sub
 
     Public Sub SetLineNumber(ByVal line As Integer) Implements dotView.SDK.IAppHost.SetLineNumber
-        MainForm.libStLine.Text = "li. " & line
+        MainForm.lblStLine.Text = "li. " & line
     End Sub
 
     Public Sub SetColNumber(ByVal col As Integer) Implements dotView.SDK.IAppHost.SetColNumber
-        MainForm.libStCol.Text = "col. " & col
+        MainForm.lblStCol.Text = "col. " & col
     End Sub
 
     Public Sub SetSelLen(ByVal len As Integer) Implements dotView.SDK.IAppHost.SetSelLen
-        MainForm.libStSel.Text = "car. " & len
+        MainForm.lblStSel.Text = "car. " & len
     End Sub
 End Class

@@ -14,7 +14,7 @@ Public Class PluginProxyTests
         Host.SetLineNumber(3)
         Host.SetColNumber(7)
         Host.SetSelLen(2)
-        Assert.Equal({"Saving", "li. 3", "col. 7", "car. 2"}, {Form.libStState.Text, Form.libStLine.Text, Form.libStCol.Text, Form.libStSel.Text})
+        Assert.Equal({"Saving", "li. 3", "col. 7", "car. 2"}, {Form.lblStState.Text, Form.lblStLine.Text, Form.lblStCol.Text, Form.lblStSel.Text})
     End Sub
 
     <Fact>
@@ -28,7 +28,7 @@ Public Class PluginProxyTests
         Assert.Throws(Of ArgumentOutOfRangeException)(Sub() Host.SetProgress(101))
         Host.HideLoading()
         Assert.False(Form.stProgress.Visible)
-        Assert.Equal("Done", Form.libStState.Text)
+        Assert.Equal("Done", Form.lblStState.Text)
     End Sub
 
     <Fact>
